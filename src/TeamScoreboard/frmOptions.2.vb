@@ -32,8 +32,6 @@ Partial Friend Class frmOptions
     Friend WithEvents colTeamColor As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents chkShowBorders As System.Windows.Forms.CheckBox
 
-    Private WithEvents KeyT As GALRARIX.Options.KeyTransfer
-
     Private m_lDefaultTab As OptionsActiveTab
     Public Property ActiveTab() As OptionsActiveTab
         Get

@@ -15,7 +15,7 @@ Partial Friend Class frmOptions
     Dim PageTeams As New TeamList
 
     'Setup objects to transfer colors to and from store object
-    Private KeyT As New GALRARIX.Options.KeyTransfer(PageOptionStore)
+    Private WithEvents KeyT As New GALRARIX.Options.KeyTransfer(PageOptionStore)
     ''' <summary>
     ''' These initializers run in declaration order, so PageOptionStore must stay declared above
     ''' them or they would receive Nothing.
