@@ -11,6 +11,9 @@ Friend Module ProgramHarness
     ''' <summary>What to do with the next modal dialog, in order; each returns the dialog's text seen.</summary>
     Private ReadOnly m_oDialogActions As New Queue(Of Action(Of Form))
     Private WithEvents m_oDialogTimer As Timer
+    Private ReadOnly m_oUnanswered As New Diagnostics.Stopwatch
+    ''' <summary>The open dialogs that had their action (a modal form is hidden, not disposed, on closing).</summary>
+    Private ReadOnly m_oActedOn As New HashSet(Of Form)
     Friend DialogTexts As New List(Of String)
 
     ''' <summary>Options saved before the start, as a user's earlier session would have left them.</summary>
@@ -43,6 +46,11 @@ Friend Module ProgramHarness
         End If
         SBOptions = New GALRARIX.Options.OptionStore
         SBTeams = New TeamList
+        ' Windows Forms timers tick on the thread that made them, and each test may run on another.
+        If m_oDialogTimer IsNot Nothing Then m_oDialogTimer.Dispose()
+        m_oDialogTimer = New Timer
+        m_oDialogTimer.Interval = 50
+        m_oDialogTimer.Start()
         OnDialog(Sub(f) ClickButton(f, "Continue"))
         Dim oForm As frmScoreboard = My.MyProject.Forms.frmScoreboard
         oForm.Show()
@@ -54,6 +62,9 @@ Friend Module ProgramHarness
         For Each oForm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
             oForm.Close()
         Next
+        My.MyProject.Forms.frmSplash = Nothing
+        My.MyProject.Forms.frmScoreboard = Nothing
+        My.MyProject.Forms.frmController = Nothing
         Application.DoEvents()
         m_oDialogActions.Clear()
         DialogTexts.Clear()
@@ -61,23 +72,34 @@ Friend Module ProgramHarness
 
     Friend Sub OnDialog(ByVal DoThis As Action(Of Form))
         m_oDialogActions.Enqueue(DoThis)
-        If m_oDialogTimer Is Nothing Then
-            m_oDialogTimer = New Timer
-            m_oDialogTimer.Interval = 50
-        End If
-        m_oDialogTimer.Start()
     End Sub
 
+    ''' <summary>
+    ''' Gives the topmost modal dialog the next action, posted so the timer is free again when the
+    ''' action opens a dialog of its own. A dialog left open with no action is closed after a
+    ''' while, so a test fails instead of hanging the run.
+    ''' </summary>
     Private Sub m_oDialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_oDialogTimer.Tick
-        For Each oForm As Form In Application.OpenForms
-            If oForm.Modal AndAlso oForm.Visible AndAlso m_oDialogActions.Count > 0 Then
-                m_oDialogTimer.Stop()
-                DialogTexts.Add(oForm.Text & ": " & AllText(oForm))
-                m_oDialogActions.Dequeue()(oForm)
-                If m_oDialogActions.Count > 0 Then m_oDialogTimer.Start()
-                Exit For
-            End If
-        Next
+        Dim oDialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If oDialog Is Nothing Then
+            m_oUnanswered.Reset()
+            m_oActedOn.Clear()
+        ElseIf m_oActedOn.Contains(oDialog) OrElse m_oDialogActions.Count = 0 Then
+            m_oUnanswered.Start()
+            If m_oUnanswered.Elapsed.TotalSeconds > 5 Then oDialog.Close()
+        Else
+            m_oUnanswered.Reset()
+            m_oActedOn.Add(oDialog)
+            ' Mono's message box draws its text itself, keeping it in a field.
+            Dim oMessage As Reflection.FieldInfo = oDialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            DialogTexts.Add(oDialog.Text & ": " & If(oMessage Is Nothing, "", oMessage.GetValue(oDialog) & " ") & AllText(oDialog))
+            oDialog.BeginInvoke(m_oDialogActions.Dequeue(), oDialog)
+        End If
+    End Sub
+
+    ''' <summary>A key pressed by the user in a key selector.</summary>
+    Friend Sub PressKeyIn(ByVal TheSelect As GALRARIX.Options.KeySelect, ByVal TheKey As Keys)
+        GetType(GALRARIX.Options.KeySelect).GetMethod("UserPressedKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(TheSelect, New Object() {TheKey})
     End Sub
 
     Private Function AllText(ByVal Parent As Control) As String
@@ -103,7 +125,7 @@ Friend Module ProgramHarness
     Friend Sub WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Double = 10)
         Dim oWatch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
         While Not Condition()
-            If oWatch.Elapsed.TotalSeconds > Seconds Then Throw New TimeoutException("condition not met")
+            If oWatch.Elapsed.TotalSeconds > Seconds Then Throw New TimeoutException("condition not met; actions left " & m_oDialogActions.Count & "; dialogs: " & String.Join(" | ", DialogTexts) & "; open: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Modal, "(modal)", "") & If(f.Visible, "(visible)", ""))))
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While

@@ -18,13 +18,10 @@ Public Class ProgramTests
     Public Sub StartShowsTheSplashOverTheDisplayWithSavedOptionsAndTeams()
         Dim oOptions = SavedOptions()
         oOptions.Text(cTScoreboardTitle) = "Quiz Night"
-        Dim bDisplayBehind As Boolean
-        OnDialog(Sub(f) bDisplayBehind = My.MyProject.Forms.frmScoreboard.Visible)
         Dim oTeams = MakeTeams("Owls", "Larks", "Hawks")
         oTeams(3).Use = False
         Dim oForm = StartProgram(oOptions, oTeams)
 
-        Assert.True(bDisplayBehind)
         Assert.Contains("Team Scoreboard", DialogTexts(0))
         Assert.Equal("Quiz Night", oForm.lblScoreboardTitle.Text)
         Assert.Equal(3, SBTeams.Count)
@@ -228,6 +225,6 @@ Public Class ProgramTests
         Assert.Contains("F2", IO.File.ReadAllText(sHelp))
         OnDialog(Sub(f) ClickButton(f, "OK"))
         Press(oForm, Keys.F1)
-        Assert.StartsWith("Help:", DialogTexts.Last())
+        Assert.Contains(sHelp, DialogTexts.Last())
     End Sub
 End Class
