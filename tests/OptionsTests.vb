@@ -61,4 +61,93 @@ Public Class OptionsTests
         Assert.Equal(Keys.D5, SBOptions.Key(cKClear))
         Assert.Equal(Keys.None, SBTeams(1).BuzzInKey)
     End Sub
+
+    <Fact>
+    Public Sub TeamsEditedInTheGridReachTheTeamsTheFileAndTheDisplay()
+        Dim oForm = StartProgram(SavedOptions(), MakeTeams("Owls", "Larks"))
+        OnDialog(Sub(f)
+                     Dim oOptions = DirectCast(f, frmOptions)
+                     With oOptions.dgvTeams
+                         Dim oRow = .Rows(.Rows.Add())
+                         oRow.Cells("colTeamEnabled").Value = True
+                         oRow.Cells("colTeamName").Value = "Eagles"
+                         .CurrentCell = oRow.Cells("colTeamName")
+                     End With
+                     oOptions.chkUseTeamColors.Checked = True
+                     oOptions.csTeamColor.SelectedColor = Color.Blue
+                     PressKeyIn(oOptions.ksTeamBuzzInKey, Keys.D6)
+                     oOptions.btnTeamsMoveUp.PerformClick()
+                     ClickButton(f, "OK")
+                 End Sub)
+        OnDialog(Sub(f) ClickButton(f, "Yes"))
+        oForm.LaunchOptionsTeams()
+
+        Assert.Contains("grab the key from Larks Buzz In Key", DialogTexts.Last())
+        Dim oSaved = LoadTeamsFromFile(TeamsFilePath)
+        For Each oTeams In {SBTeams, oSaved}
+            Assert.Equal("Eagles", oTeams(2).Name)
+            Assert.Equal(Keys.D6, oTeams(2).BuzzInKey)
+            Assert.Equal(Keys.None, oTeams(3).BuzzInKey)
+            Assert.Equal(Color.Blue.ToArgb, oTeams(2).TeamColor.ToArgb)
+            Assert.True(oTeams.UseTeamColors)
+        Next
+        Assert.Equal({"Owls", "Eagles", "Larks"}, Panels(oForm).Select(Function(p) p.TeamName).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SelectedRowsMoveTogetherAndAreRemovedTogether()
+        Dim oForm = StartProgram(SavedOptions(), MakeTeams("A", "B", "C", "D"))
+        Dim bCanMoveDown As Boolean = True
+        OnDialog(Sub(f)
+                     Dim oOptions = DirectCast(f, frmOptions)
+                     With oOptions.dgvTeams
+                         .ClearSelection()
+                         .Rows(0).Cells("colTeamName").Selected = True
+                         .Rows(2).Cells("colTeamName").Selected = True
+                     End With
+                     oOptions.btnTeamsMoveDown.PerformClick()
+                     bCanMoveDown = oOptions.btnTeamsMoveDown.Enabled
+                     oOptions.btnTeamsRemoveSelected.PerformClick()
+                     ClickButton(f, "OK")
+                 End Sub)
+        OnDialog(Sub(f) ClickButton(f, "Yes"))
+        oForm.LaunchOptionsTeams()
+
+        Assert.False(bCanMoveDown)
+        Assert.Equal({"B", "D"}, SBTeams.Cast(Of Team).Select(Function(t) t.Name).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ControlScreenOptionIsRefusedByTheLicenceCheck()
+        Dim oForm = StartProgram(SavedOptions(), Nothing)
+        EditOptions(oForm, Sub(f) GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.chkShowControlScreen, New Object() {EventArgs.Empty}), "OK")
+        Assert.Equal("0", SBOptions.Text(cTShowControlScreen))
+        Assert.Empty(Application.OpenForms.OfType(Of frmController)())
+    End Sub
+
+    <Fact>
+    Public Sub PrintSendsTheDialogsClientAreaToTheChosenPrinter()
+        Dim oForm = StartProgram(SavedOptions(), Nothing)
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".ps")
+        Dim oOptions As frmOptions = Nothing
+        OnDialog(Sub(f)
+                     oOptions = DirectCast(f, frmOptions)
+                     oOptions.btnPrintForm.PerformClick()
+                     ClickButton(f, "Cancel")
+                 End Sub)
+        OnDialog(Sub(f)
+                     oOptions.PrintDialog1.PrinterSettings.PrintFileName = sFile
+                     For Each oBox In AllControls(f).OfType(Of CheckBox)()
+                         If oBox.Text.Replace("&", "") = "Print to file" Then oBox.Checked = True
+                     Next
+                     ClickButton(f, "OK")
+                 End Sub)
+        oForm.ShowOptions()
+
+        ' The page comes out landscape (wider than high), with the form's picture on it.
+        Dim sPrinted As String = IO.File.ReadAllText(sFile)
+        Dim oMedia = Text.RegularExpressions.Regex.Match(sPrinted, "%%DocumentMedia: \S+ (\d+) (\d+)")
+        Assert.True(CInt(oMedia.Groups(1).Value) > CInt(oMedia.Groups(2).Value))
+        Assert.Contains("image", sPrinted)
+    End Sub
 End Class

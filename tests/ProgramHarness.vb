@@ -102,6 +102,15 @@ Friend Module ProgramHarness
         GetType(GALRARIX.Options.KeySelect).GetMethod("UserPressedKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(TheSelect, New Object() {TheKey})
     End Sub
 
+    Friend Function AllControls(ByVal Parent As Control) As List(Of Control)
+        Dim oAll As New List(Of Control)
+        For Each oChild As Control In Parent.Controls
+            oAll.Add(oChild)
+            oAll.AddRange(AllControls(oChild))
+        Next
+        Return oAll
+    End Function
+
     Private Function AllText(ByVal Parent As Control) As String
         Dim sText As String = ""
         For Each oChild As Control In Parent.Controls
