@@ -452,7 +452,7 @@ Friend Class frmScoreboard
     End Sub
 
     Private Function IsSorted() As Boolean
-        Return m_oHandlers.Count > 0 AndAlso Not m_oHandlers.Exists(Function(oHandler) oHandler.SortIndex = 0)
+        Return m_oDisplayPanels.Count > 0 AndAlso Not m_oDisplayPanels.Exists(Function(oPanel) oPanel.SortIndex = 0)
     End Function
 
     ''' <summary>
@@ -464,7 +464,7 @@ Friend Class frmScoreboard
         For i As Integer = 0 To m_oHandlers.Count - 1
             oOrder.Add(i)
         Next
-        If IsSorted() Then oOrder.Sort(Function(a, b) m_oHandlers(a).SortIndex.CompareTo(m_oHandlers(b).SortIndex))
+        If IsSorted() Then oOrder.Sort(Function(a, b) m_oDisplayPanels(a).SortIndex.CompareTo(m_oDisplayPanels(b).SortIndex))
         Return oOrder
     End Function
 
