@@ -48,6 +48,7 @@ Friend Module ProgramHarness
         SBTeams = New TeamList
         ' Windows Forms timers tick on the thread that made them, and each test may run on another.
         If m_oDialogTimer IsNot Nothing Then m_oDialogTimer.Dispose()
+        m_oActedOn.Clear()
         m_oDialogTimer = New Timer
         m_oDialogTimer.Interval = 50
         m_oDialogTimer.Start()

@@ -216,6 +216,13 @@ Public Class ProgramTests
 
         oForm.Close()
         Assert.Equal(500, Registry.CurrentUser.OpenSubKey("Software\" & cProgramName & "\Windows\Display").GetValue("Width"))
+
+        ' With Save Window State on, the next start puts the window back where it was.
+        Dim oNextStart As New GALRARIX.Options.OptionStore
+        oNextStart.Text(cTSetDisplayPosition) = "0"
+        oNextStart.Text(cTSaveWindowState) = "1"
+        oNextStart.Text(cTTeamsFile) = TeamsFilePath
+        Assert.Equal(New Rectangle(40, 30, 500, 400), StartProgram(oNextStart, Nothing).Bounds)
     End Sub
 
     <Fact>

@@ -1200,7 +1200,6 @@ Friend Class frmScoreboard
         If m_oController Is Nothing Then Exit Sub
         Dim cText As Color = SBOptions.Color(cCText)
         With m_oController
-            .BackColor = Me.BackColor
             .BackgroundImage = Me.BackgroundImage
             .lblScoreboardTitle.Text = Me.lblScoreboardTitle.Text
             .lblScoreboardTitle.ForeColor = cText
