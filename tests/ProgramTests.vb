@@ -234,4 +234,35 @@ Public Class ProgramTests
         Press(oForm, Keys.F1)
         Assert.Contains(sHelp, DialogTexts.Last())
     End Sub
+
+    <Fact>
+    Public Sub SortFillsColumnsFromTheChosenCornerInIncreasingOrder()
+        Dim oOptions = SavedOptions()
+        oOptions.Text(cTLayoutOption) = "2"
+        oOptions.Text(cTLayoutCols) = "2"
+        oOptions.Text(cTSortDirection) = "0"
+        oOptions.Text(cTSortOrientation) = "1"
+        oOptions.Text(cTSortStartLocation) = "3"
+        Dim oForm = StartProgram(oOptions, MakeTeams("A", "B", "C", "D"))
+        Panels(oForm)(0).ScoreNumber.Focus()
+        For Each eKey In {Keys.D3, Keys.Right, Keys.D2, Keys.Right, Keys.D1, Keys.Right, Keys.D3, Keys.D3}
+            Press(oForm, eKey)
+        Next
+        Press(oForm, Keys.S)
+        ' Scores A -1, B 5, C 1, D -2: lowest at the bottom right, then up that column.
+        Dim oCells = Panels(oForm).Select(Function(p) oForm.tlpTeams.GetCellPosition(p).ToString()).ToArray()
+        Assert.Equal({"1,0", "0,0", "0,1", "1,1"}, oCells)
+    End Sub
+
+    <Fact>
+    Public Sub ClockCountingUpStopsAtThePeriodLength()
+        Dim oOptions = SavedOptions()
+        oOptions.ClockDirection(cDClockDirection) = GALRARIX.Timing.TimeKeeper.CountDirectionEnum.Up
+        oOptions.Time(cTPeriodLength) = TimeSpan.FromSeconds(1)
+        Dim oForm = StartProgram(oOptions, Nothing)
+        Assert.Equal("00:00", oForm.ledtPeriodTime.Text)
+        Press(oForm, Keys.Space)
+        WaitFor(Function() Not oForm.hPeriodTime.Running, 4)
+        Assert.Equal("00:01", oForm.ledtPeriodTime.Text)
+    End Sub
 End Class
