@@ -118,6 +118,7 @@ Public Class ProgramTests
         Assert.NotNull(oPlayer)
         oForm.frmScoreboard_KeyDown(oForm, New KeyEventArgs(Keys.B))
         Assert.Same(oPlayer, oPlayerField.GetValue(oForm))
+        Threading.Thread.Sleep(300) ' held as a hand holds it: Mono's looping play starts on another thread
         oForm.frmScoreboard_KeyUp(oForm, New KeyEventArgs(Keys.B))
         Assert.Null(oPlayerField.GetValue(oForm))
     End Sub
