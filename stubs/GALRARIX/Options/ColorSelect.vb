@@ -2,44 +2,22 @@
 ' button that opens a colour dialog.
 Namespace GALRARIX.Options
     Public Class ColorSelect
-        Inherits UserControl
+        Inherits CaptionedSelect
         ''' <summary>Raised by the dialog and by setting SelectedColor in code.</summary>
         Public Event SelectedColorChanged(ByRef sender As ColorSelect, ByVal NewColor As Color)
 
-        Private m_lblCaption As New Label
         Private WithEvents m_pnlSwatch As New Panel
         Private WithEvents m_btnChoose As New Button
-        Private m_iLabelWidth As Integer
         Private m_oColor As Color = Color.Empty
 
         Public Sub New()
-            m_lblCaption.TextAlign = ContentAlignment.MiddleLeft
             m_pnlSwatch.BorderStyle = BorderStyle.FixedSingle
             m_btnChoose.Text = "..."
-            Me.Controls.Add(m_lblCaption)
             Me.Controls.Add(m_pnlSwatch)
             Me.Controls.Add(m_btnChoose)
             Me.Size = New Size(250, 23)
         End Sub
 
-        Public Property LabelText() As String
-            Get
-                Return m_lblCaption.Text
-            End Get
-            Set(ByVal Value As String)
-                m_lblCaption.Text = Value
-                Me.ArrangeParts()
-            End Set
-        End Property
-        Public Property LabelWidth() As Integer
-            Get
-                Return m_iLabelWidth
-            End Get
-            Set(ByVal Value As Integer)
-                m_iLabelWidth = Value
-                Me.ArrangeParts()
-            End Set
-        End Property
         Public Property SelectedColor() As Color
             Get
                 Return m_oColor
@@ -61,18 +39,10 @@ Namespace GALRARIX.Options
             End Using
         End Sub
 
-        Private Sub ArrangeParts()
-            Dim iWidth As Integer = m_iLabelWidth
-            If iWidth <= 0 Then iWidth = m_lblCaption.PreferredWidth
+        Protected Overrides Sub ArrangeParts(ByVal CaptionWidth As Integer)
             Dim iHeight As Integer = Me.ClientSize.Height
-            m_lblCaption.Bounds = New Rectangle(0, 0, iWidth, iHeight)
-            m_btnChoose.Bounds = New Rectangle(Math.Max(Me.ClientSize.Width - 30, iWidth + 20), 0, 30, iHeight)
-            m_pnlSwatch.Bounds = New Rectangle(iWidth, 2, m_btnChoose.Left - iWidth - 4, Math.Max(iHeight - 4, 1))
-        End Sub
-
-        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
-            MyBase.OnLayout(e)
-            Me.ArrangeParts()
+            m_btnChoose.Bounds = New Rectangle(Math.Max(Me.ClientSize.Width - 30, CaptionWidth + 20), 0, 30, iHeight)
+            m_pnlSwatch.Bounds = New Rectangle(CaptionWidth, 2, m_btnChoose.Left - CaptionWidth - 4, Math.Max(iHeight - 4, 1))
         End Sub
     End Class
 End Namespace

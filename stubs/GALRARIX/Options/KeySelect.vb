@@ -5,7 +5,7 @@ Namespace GALRARIX.Options
     ''' Setting KeyCode in code raises KeyChanged only. KeyName is the caption.
     ''' </summary>
     Public Class KeySelect
-        Inherits UserControl
+        Inherits CaptionedSelect
         Implements IKeyUser
 
         Public Event KeyChanging(ByRef sender As KeySelect, ByVal NewKey As Keys, ByRef Cancel As Boolean)
@@ -27,39 +27,17 @@ Namespace GALRARIX.Options
             End Sub
         End Class
 
-        Private m_lblCaption As New Label
         Private m_txtKey As New KeyBox
-        Private m_iLabelWidth As Integer
         Private m_eKeyCode As Keys = Keys.None
         Private m_sKeyName As String
 
         Public Sub New()
-            m_lblCaption.TextAlign = ContentAlignment.MiddleLeft
             m_txtKey.ReadOnly = True
             m_txtKey.BackColor = SystemColors.Window
-            Me.Controls.Add(m_lblCaption)
             Me.Controls.Add(m_txtKey)
             Me.Size = New Size(250, 23)
         End Sub
 
-        Public Property LabelText() As String
-            Get
-                Return m_lblCaption.Text
-            End Get
-            Set(ByVal Value As String)
-                m_lblCaption.Text = Value
-                Me.ArrangeParts()
-            End Set
-        End Property
-        Public Property LabelWidth() As Integer
-            Get
-                Return m_iLabelWidth
-            End Get
-            Set(ByVal Value As Integer)
-                m_iLabelWidth = Value
-                Me.ArrangeParts()
-            End Set
-        End Property
 
         Public Property KeyCode() As Keys Implements IKeyUser.KeyCode
             Get
@@ -88,16 +66,8 @@ Namespace GALRARIX.Options
             If Not bCancel Then Me.KeyCode = NewKey
         End Sub
 
-        Private Sub ArrangeParts()
-            Dim iWidth As Integer = m_iLabelWidth
-            If iWidth <= 0 Then iWidth = m_lblCaption.PreferredWidth
-            m_lblCaption.Bounds = New Rectangle(0, 0, iWidth, Me.ClientSize.Height)
-            m_txtKey.Bounds = New Rectangle(iWidth, (Me.ClientSize.Height - m_txtKey.Height) \ 2, Math.Max(Me.ClientSize.Width - iWidth, 20), m_txtKey.Height)
-        End Sub
-
-        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
-            MyBase.OnLayout(e)
-            Me.ArrangeParts()
+        Protected Overrides Sub ArrangeParts(ByVal CaptionWidth As Integer)
+            m_txtKey.Bounds = New Rectangle(CaptionWidth, (Me.ClientSize.Height - m_txtKey.Height) \ 2, Math.Max(Me.ClientSize.Width - CaptionWidth, 20), m_txtKey.Height)
         End Sub
     End Class
 End Namespace

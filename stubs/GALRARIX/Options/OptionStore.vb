@@ -56,25 +56,25 @@ Namespace GALRARIX.Options
             Return oEntry
         End Function
 
-        Private Function GetValue(ByVal Kind As String, ByVal Name As String) As Object
+        Friend Function GetValue(ByVal Kind As String, ByVal Name As String) As Object
             Dim oEntry As OptionEntry = FindEntry(Kind, Name)
             If oEntry Is Nothing Then Return m_oKinds(Kind).Empty
             Return oEntry.Value
         End Function
 
-        Private Function GetDefault(ByVal Kind As String, ByVal Name As String) As Object
+        Friend Function GetDefault(ByVal Kind As String, ByVal Name As String) As Object
             Dim oEntry As OptionEntry = FindEntry(Kind, Name)
             If oEntry Is Nothing Then Return m_oKinds(Kind).Empty
             Return oEntry.DefaultValue
         End Function
 
-        Private Function GetGroupName(ByVal Kind As String, ByVal Name As String) As String
+        Friend Function GetGroupName(ByVal Kind As String, ByVal Name As String) As String
             Dim oEntry As OptionEntry = FindEntry(Kind, Name)
             If oEntry Is Nothing Then Return ""
             Return oEntry.GroupName
         End Function
 
-        Private Sub SetValue(ByVal Kind As String, ByVal Name As String, ByVal Value As Object)
+        Friend Sub SetValue(ByVal Kind As String, ByVal Name As String, ByVal Value As Object)
             Dim oEntry As OptionEntry = FindEntry(Kind, Name)
             If oEntry Is Nothing Then
                 m_oKinds(Kind).Entries(Name) = New OptionEntry(Value, m_oKinds(Kind).Empty, "")
@@ -147,16 +147,6 @@ Namespace GALRARIX.Options
                 SetValue("Picture", Name, Value)
             End Set
         End Property
-        Public ReadOnly Property PictureDefault(ByVal Name As String) As String
-            Get
-                Return CStr(GetDefault("Picture", Name))
-            End Get
-        End Property
-        Public ReadOnly Property PictureGroupName(ByVal Name As String) As String
-            Get
-                Return GetGroupName("Picture", Name)
-            End Get
-        End Property
         Public Property Time(ByVal Name As String) As TimeSpan
             Get
                 Return CType(GetValue("Time", Name), TimeSpan)
@@ -189,16 +179,6 @@ Namespace GALRARIX.Options
                 SetValue("Key", Name, Value)
             End Set
         End Property
-        Public ReadOnly Property KeyDefault(ByVal Name As String) As Keys
-            Get
-                Return CType(GetDefault("Key", Name), Keys)
-            End Get
-        End Property
-        Public ReadOnly Property KeyGroupName(ByVal Name As String) As String
-            Get
-                Return GetGroupName("Key", Name)
-            End Get
-        End Property
         Public Property Color(ByVal Name As String) As Color
             Get
                 Return CType(GetValue("Color", Name), Color)
@@ -206,16 +186,6 @@ Namespace GALRARIX.Options
             Set(ByVal Value As Color)
                 SetValue("Color", Name, Value)
             End Set
-        End Property
-        Public ReadOnly Property ColorDefault(ByVal Name As String) As Color
-            Get
-                Return CType(GetDefault("Color", Name), Color)
-            End Get
-        End Property
-        Public ReadOnly Property ColorGroupName(ByVal Name As String) As String
-            Get
-                Return GetGroupName("Color", Name)
-            End Get
         End Property
 
         ''' <summary>Marks a key that no option or team may take.</summary>
