@@ -77,6 +77,14 @@ Public Class OptionsTests
                      oOptions.csTeamColor.SelectedColor = Color.Blue
                      PressKeyIn(oOptions.ksTeamBuzzInKey, Keys.D6)
                      oOptions.btnTeamsMoveUp.PerformClick()
+                     ' New rows whose colour is left as the box shows it keep that colour.
+                     With oOptions.dgvTeams
+                         For Each sName In {"Kites", "Rooks"}
+                             Dim oRow = .Rows(.Rows.Add())
+                             oRow.Cells("colTeamName").Value = sName
+                             .CurrentCell = oRow.Cells("colTeamName")
+                         Next
+                     End With
                      ClickButton(f, "OK")
                  End Sub)
         OnDialog(Sub(f) ClickButton(f, "Yes"))
@@ -89,6 +97,7 @@ Public Class OptionsTests
             Assert.Equal(Keys.D6, oTeams(2).BuzzInKey)
             Assert.Equal(Keys.None, oTeams(3).BuzzInKey)
             Assert.Equal(Color.Blue.ToArgb, oTeams(2).TeamColor.ToArgb)
+            Assert.Equal(Color.White.ToArgb, oTeams(5).TeamColor.ToArgb)
             Assert.True(oTeams.UseTeamColors)
         Next
         Assert.Equal({"Owls", "Eagles", "Larks"}, Panels(oForm).Select(Function(p) p.TeamName).ToArray())

@@ -17,6 +17,9 @@ Public Class PanelTests
     Public Sub HandlerKeepsEveryPanelOfItsTeamInStep()
         Dim oOwls = MakeTeams("Owls")(1)
         oOwls.Score = "3"
+        oOwls.Picture = IO.Path.Combine(IO.Path.GetTempPath(), "scoreboard-tests.png")
+        Dim oBitmap As New Bitmap(4, 4)
+        oBitmap.Save(oOwls.Picture)
         Dim oHandler As New TeamPanelHandler(oOwls, New GALRARIX.Handlers.NumberHandler)
         oHandler.Score = oOwls.Score
         Dim oFirst As New TeamPanelDisplay, oSecond As New TeamPanelDisplay
@@ -24,6 +27,8 @@ Public Class PanelTests
         oHandler.AddPanel(oSecond)
         Assert.Equal("Owls", oSecond.TeamName)
         Assert.Equal("3", oSecond.ScoreNumber.Text)
+        ' The picture loads in the background, the placeholder first.
+        WaitFor(Function() oSecond.picPicture.Image IsNot Nothing AndAlso oSecond.picPicture.Image.Width = 4)
 
         oHandler.Score = "7"
         Assert.Equal("7", oOwls.Score)
@@ -43,6 +48,7 @@ Public Class PanelTests
         Assert.Equal("Larks", oSecond.TeamName)
         Assert.Equal("2", oSecond.ScoreNumber.Text)
         Assert.Equal("8", oOwls.Score)
+        Assert.Null(oSecond.picPicture.Image)
     End Sub
 
     <Fact>

@@ -182,6 +182,7 @@ Public Class ProgramTests
         Dim oOptions = SavedOptions()
         oOptions.Text(cTShowControlScreen) = "1"
         oOptions.Text(cTScoreboardTitle) = "Finals"
+        oOptions.Text(cTControlLayoutMatchesDisplay) = "1"
         Dim oForm = StartProgram(oOptions, MakeTeams("Owls", "Larks"))
         Dim oController = Application.OpenForms.OfType(Of frmController)().Single()
         Assert.True(oController.Visible)
@@ -194,6 +195,25 @@ Public Class ProgramTests
         oForm.frmScoreboard_KeyDown(oController, New KeyEventArgs(Keys.D2))
         Assert.Equal("5", oControlPanels(1).ScoreNumber.Text)
         Assert.Equal("0,5", LedTexts(oForm))
+
+        ' A display made tall puts its teams in a column, and the control screen follows.
+        oForm.Size = New Size(300, 900)
+        Application.DoEvents()
+        Assert.Equal("0,1", oForm.tlpTeams.GetCellPosition(Panels(oForm)(1)).ToString())
+        Assert.Equal("0,1", DirectCast(oControlPanels(1).Parent, TableLayoutPanel).GetCellPosition(oControlPanels(1)).ToString())
+
+        ' Typed times are taken when each box is left without Enter, the second time too: Mono
+        ' then drops a lone edit.
+        Dim oTyping = AllControls(oController.tsPeriodTime).OfType(Of TextBox)().ToList()
+        For Each sTime In {"1:30", "2:15"}
+            oTyping(1).Focus()
+            oTyping(1).Text = sTime.Split(":"c)(0)
+            oTyping(2).Focus()
+            oTyping(2).Text = sTime.Split(":"c)(1)
+            oController.btnSetTime.Focus()
+            oController.btnSetTime.PerformClick()
+            Assert.Equal("0" & sTime, oForm.ledtPeriodTime.Text)
+        Next
 
         oController.Close()
         WaitFor(Function() oForm.IsDisposed)
@@ -227,13 +247,27 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub HelpOpensTheShippedPage()
+    Public Sub HelpAndTheSplashLinkOpenTheirPagesInTheViewer()
         Dim oForm = StartProgram(SavedOptions(), Nothing)
         Dim sHelp = IO.Path.Combine(Application.StartupPath, "Help", "TeamScoreboard.html")
         Assert.Contains("F2", IO.File.ReadAllText(sHelp))
-        OnDialog(Sub(f) ClickButton(f, "OK"))
-        Press(oForm, Keys.F1)
-        Assert.Contains(sHelp, DialogTexts.Last())
+        ' Under Mono, Windows Forms' help goes to the viewer that MONO_HELP_VIEWER names.
+        Dim sViewer = IO.Path.Combine(IO.Path.GetTempPath(), "scoreboard-viewer.sh")
+        Dim sSeen = sViewer & ".seen"
+        IO.File.Delete(sSeen)
+        IO.File.WriteAllText(sViewer, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & sSeen & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & sViewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", sViewer)
+        Try
+            Press(oForm, Keys.F1)
+            WaitFor(Function() IO.File.Exists(sSeen) AndAlso IO.File.ReadAllText(sSeen).Contains(sHelp))
+            Using oSplash As New frmSplash
+                GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oSplash.lnkConfigureMultipleScreens, New Object() {New LinkLabelLinkClickedEventArgs(Nothing)})
+            End Using
+            WaitFor(Function() IO.File.ReadAllText(sSeen).Contains("http://"))
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
     End Sub
 
     <Fact>

@@ -196,6 +196,7 @@ Partial Friend Class TeamPanelDisplay
         End Get
         Set(ByVal NewImage As String)
             picPicture.ImageLocation = NewImage
+            If NewImage = "" Then picPicture.Image = Nothing
         End Set
     End Property
 

@@ -559,11 +559,12 @@ Friend Class frmScoreboard
         Me.tlpTeams.Bounds = Me.pnlTeamArea.ClientRectangle
         m_szDisplayGrid = LayoutTable(Me.tlpTeams, m_oDisplayPanels, CType(NumOption(cTLayoutOption), LayoutOptionEnum), Size.Empty)
         CenterInParent(Me.lblNoTeams)
+        RepositionTeamPanelsControl()
     End Sub
 
     ''' <summary>
     ''' Lays out the control screen's teams: like the display's grid when Control Layout Matches
-    ''' Display is on, else Auto in its own area. Called by the control screen on resize.
+    ''' Display is on, else Auto in its own area. Called when either window lays out its teams.
     ''' </summary>
     Friend Sub RepositionTeamPanelsControl()
         If m_oController Is Nothing OrElse m_oControlTable Is Nothing Then Exit Sub
@@ -1009,7 +1010,7 @@ Friend Class frmScoreboard
     Friend Sub ShowHelp()
         Dim sHelp As String = IO.Path.Combine(IO.Path.Combine(Application.StartupPath, "Help"), "TeamScoreboard.html")
         Try
-            System.Diagnostics.Process.Start(sHelp)
+            Help.ShowHelp(Me, sHelp)
         Catch ex As Exception
             MsgBox("The help could not be opened. It is here:" & vbCrLf & sHelp, MsgBoxStyle.Information, "Help")
         End Try

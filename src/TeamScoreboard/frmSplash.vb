@@ -76,7 +76,7 @@ Friend Class frmSplash
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkConfigureMultipleScreens.LinkClicked
-        System.Diagnostics.Process.Start("http://www.norrirex.com/screensetup")
+        Help.ShowHelp(Me, "http://www.norrirex.com/screensetup")
     End Sub
 
 End Class

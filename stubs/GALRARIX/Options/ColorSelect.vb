@@ -23,7 +23,6 @@ Namespace GALRARIX.Options
                 Return m_oColor
             End Get
             Set(ByVal Value As Color)
-                If Value = m_oColor Then Exit Property
                 m_oColor = Value
                 ' The swatch shows the colour without its transparency.
                 m_pnlSwatch.BackColor = Color.FromArgb(255, Value)

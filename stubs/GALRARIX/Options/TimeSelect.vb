@@ -44,6 +44,7 @@ Namespace GALRARIX.Options
             m_nudSeconds.Maximum = 59
             For Each nudBox As NumericUpDown In New NumericUpDown() {m_nudHours, m_nudMinutes, m_nudSeconds}
                 AddHandler nudBox.ValueChanged, AddressOf Me.Box_ValueChanged
+                AddHandler nudBox.Leave, AddressOf Me.Box_Leave
             Next
             Me.Controls.AddRange(New Control() {m_lblCaption, m_nudHours, m_lblHoursColon, m_nudMinutes, m_lblMinutesColon, m_nudSeconds})
             Me.ArrangeParts()
@@ -196,6 +197,12 @@ Namespace GALRARIX.Options
             If tsNew = m_tsTime Then Exit Sub
             m_tsTime = tsNew
             RaiseEvent TimeChanged(Me, tsNew)
+        End Sub
+
+        ''' <summary>Mono's box can drop typed text that was not ended with Enter; leaving the box takes it.</summary>
+        Private Sub Box_Leave(ByVal sender As Object, ByVal e As EventArgs)
+            Dim decTyped As Decimal
+            If Decimal.TryParse(CType(sender, NumericUpDown).Text, decTyped) Then SetBox(CType(sender, NumericUpDown), decTyped)
         End Sub
 
         Private Sub ArrangeParts()
