@@ -85,6 +85,8 @@ Public Class OptionsTests
                              .CurrentCell = oRow.Cells("colTeamName")
                          Next
                      End With
+                     ' A key Mono knows by no code (Keys.None) clashes with no team, not with Kites' unset key.
+                     PressKeyIn(oOptions.ksTeamBuzzInKey, Keys.None)
                      ClickButton(f, "OK")
                  End Sub)
         OnDialog(Sub(f) ClickButton(f, "Yes"))

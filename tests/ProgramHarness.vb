@@ -87,7 +87,10 @@ Friend Module ProgramHarness
             m_oActedOn.Clear()
         ElseIf m_oActedOn.Contains(oDialog) OrElse m_oDialogActions.Count = 0 Then
             m_oUnanswered.Start()
-            If m_oUnanswered.Elapsed.TotalSeconds > 5 Then oDialog.Close()
+            If m_oUnanswered.Elapsed.TotalSeconds > 5 Then
+                DialogTexts.Add("Unanswered: " & oDialog.Text)
+                oDialog.Close()
+            End If
         Else
             m_oUnanswered.Reset()
             m_oActedOn.Add(oDialog)

@@ -33,6 +33,13 @@ Public Class TeamFileTests
         Assert.Equal("0", oRead(1).Score)
         Assert.Equal("-3", oTeams.Clone(True)(2).Score)
         Assert.Null(oRead(3))
+
+        ' A file with no whitespace between its elements loses no team and no field.
+        oRead = New TeamList
+        Assert.True(oRead.FromXMLStream(New MemoryStream(Text.Encoding.UTF8.GetBytes( _
+            "<Teams><Team><Name>A</Name><BuzzInKey>W</BuzzInKey></Team><Team><Name>B</Name></Team></Teams>"))))
+        Assert.Equal("B", oRead(2).Name)
+        Assert.Equal(Keys.W, oRead(1).BuzzInKey)
     End Sub
 
     <Fact>

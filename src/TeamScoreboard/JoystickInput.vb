@@ -141,7 +141,8 @@ Class TeamList
                 Else
                     m_UseTeamColors = False
                 End If
-                While Reader.Read()
+                Reader.Read()
+                While Not Reader.EOF
                     If Reader.IsStartElement(XML_ELEMENT_TEAM) Then
                         ' ReadSubtree confines Team.FromXML to this one Team element. Closing it
                         ' leaves the outer reader on the Team end tag, which ReadEndElement then
@@ -152,6 +153,8 @@ Class TeamList
                         SubTreeReader.Close()
                         Me.Add(TheTeam)
                         Reader.ReadEndElement()
+                    Else
+                        Reader.Read()
                     End If
                 End While
             End If
@@ -304,7 +307,8 @@ Class Team
             ' zero rather than keeping an earlier value. Fields whose elements are absent keep
             ' their current values.
             m_sScore = 0
-            While Reader.Read()
+            Reader.Read()
+            While Not Reader.EOF
                 If Reader.IsStartElement() Then
                     Select Case Reader.Name
                         Case XML_ELEMENT_USE
@@ -341,6 +345,8 @@ Class Team
                             ' Skip steps over the whole unknown element, including its children.
                             Reader.Skip()
                     End Select
+                Else
+                    Reader.Read()
                 End If
             End While
         End If

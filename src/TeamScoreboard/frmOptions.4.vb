@@ -137,15 +137,16 @@ Partial Friend Class frmOptions
 	End Sub
 	''' <summary>
 	''' An empty path or a file that cannot be loaded yields Nothing, so one bad picture does not
-	''' stop the grid from filling. A Bitmap made from a file keeps that file open while the Bitmap
-	''' exists.
+	''' stop the grid from filling. The grid gets a copy, so the file is not kept open.
 	''' </summary>
 	Private Function TeamsImageForPictureColumn(ByRef PictureLocation As String) As Bitmap
 		If PictureLocation = "" Then
 			Return Nothing
 		End If
 		Try 
-			TeamsImageForPictureColumn = New Bitmap(PictureLocation)
+			Using FileImage As New Bitmap(PictureLocation)
+				TeamsImageForPictureColumn = New Bitmap(FileImage)
+			End Using
 		Catch ex As Exception
 			TeamsImageForPictureColumn = Nothing
 		End Try
@@ -496,14 +497,17 @@ Partial Friend Class frmOptions
 		Return Nothing
 	End Function
 	''' <summary>
-	''' The requesting row is skipped so a team never conflicts with its own key. The change
-	''' callback is attached only when there is no requesting row, which is the case when another
-	''' key selector is taking the key; the team panel is then refreshed.
+	''' The requesting row is skipped so a team never conflicts with its own key, and Keys.None is
+	''' never in use. The change callback is attached only when there is no requesting row, which
+	''' is the case when another key selector is taking the key; the team panel is then refreshed.
 	''' </summary>
 	Private Function GetTeamUsingKey(ByVal TheKey As Keys, Optional ByVal Requestor As DataGridViewRow = Nothing) As TeamGridKeyUser
 		Dim oRow As DataGridViewRow
 		Dim TheDelegate As TeamGridKeyUser.GridChangedDelegate = Nothing
 
+		If TheKey = Keys.None Then
+			Return Nothing
+		End If
 		For Each oRow In dgvTeams.Rows
 			If oRow Is Requestor Then
 				Continue For
@@ -600,9 +604,10 @@ Partial Friend Class frmOptions
 	Private Function GetTeamColorImage(ByVal TheTeamColor As Color) As Bitmap
 		Dim BorderWidth As Integer = 10
 		Dim TeamColorImage As New Bitmap(100, 100)
-		Dim g As Graphics = Graphics.FromImage(TeamColorImage)
-		g.FillRectangle(New SolidBrush(Color.Black), 0, 0, 100, 100)
-		g.FillRectangle(New SolidBrush(TheTeamColor), BorderWidth, BorderWidth, 100 - (2 * BorderWidth), 100 - (2 * BorderWidth))
+		Using g As Graphics = Graphics.FromImage(TeamColorImage), BlackBrush As New SolidBrush(Color.Black), TeamBrush As New SolidBrush(TheTeamColor)
+			g.FillRectangle(BlackBrush, 0, 0, 100, 100)
+			g.FillRectangle(TeamBrush, BorderWidth, BorderWidth, 100 - (2 * BorderWidth), 100 - (2 * BorderWidth))
+		End Using
 
 		GetTeamColorImage = TeamColorImage
 	End Function

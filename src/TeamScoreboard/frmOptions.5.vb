@@ -29,7 +29,7 @@ Partial Friend Class frmOptions
 
         Private Sub CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
             For Each oItem As RadioOptionTransferItem In m_oItems
-                If sender Is oItem.OptionField Then
+                If sender Is oItem.OptionField AndAlso oItem.OptionField.Checked Then
                     m_oOptions.Text(m_sOptionTextName) = CStr(oItem.OptionValue)
                 End If
             Next

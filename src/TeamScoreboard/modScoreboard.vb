@@ -221,8 +221,11 @@ Module modScoreboard
         Catch ex As Exception
             Return False
         End Try
-        TheTeams.ToXMLStream(ts, False)
-        ts.Close()
+        Try
+            TheTeams.ToXMLStream(ts, False)
+        Finally
+            ts.Close()
+        End Try
         Return True
     End Function
     ''' <summary>
