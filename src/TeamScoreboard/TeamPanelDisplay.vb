@@ -28,7 +28,7 @@ Partial Friend Class TeamPanelDisplay
     End Sub
 #End Region
 
-#Region "IScorePanel Members"
+#Region "ITeamPanel Members"
     Public Property PanelOptions() As TeamPanelOptions
         Get
             Return m_oPanelOptions
@@ -123,7 +123,7 @@ Partial Friend Class TeamPanelDisplay
     ''' </summary>
     Private Function SizeControls(ByRef NewHeight As Long) As Size
         Dim oNewSize As New Size(0, 0)
-        Dim lameHeight As Long = 1
+        Dim lNameProportion As Long = 1
 
         'for any of the below calculations, a value of zero may result in a zero dimension
         '    in those cases, exit sub
@@ -133,8 +133,8 @@ Partial Friend Class TeamPanelDisplay
                 m_oPanelOptions.TeamNameLocation = TeamNameLocationEnum.None Then
             lProportionTotal = PROPORTION_SCORE
         Else
-            lameHeight = PROPORTION_SCORE * m_oPanelOptions.TeamNameHeight / 100
-            lProportionTotal = PROPORTION_SPACING + PROPORTION_SCORE + lameHeight
+            lNameProportion = PROPORTION_SCORE * m_oPanelOptions.TeamNameHeight / 100
+            lProportionTotal = PROPORTION_SPACING + PROPORTION_SCORE + lNameProportion
         End If
 
         Dim dblPaddingVert As Double
@@ -142,24 +142,24 @@ Partial Friend Class TeamPanelDisplay
             dblPaddingVert = m_oPanelOptions.ScorePaddingVertical / 100
         End If
 
-        Dim fakeHeight As Long
-        fakeHeight = NewHeight * (PROPORTION_SCORE / lProportionTotal) / (1 + 2 * dblPaddingVert)
+        Dim lScoreFontSize As Long
+        lScoreFontSize = NewHeight * (PROPORTION_SCORE / lProportionTotal) / (1 + 2 * dblPaddingVert)
 
         If m_oPanelOptions IsNot Nothing Then
-            lednScore.PaddingHoriz = m_oPanelOptions.ScorePaddingHorizontal * fakeHeight / 100
-            lednScore.PaddingVertical = fakeHeight * dblPaddingVert
-            lednScore.Spacing = m_oPanelOptions.ScoreSpacingDigits * fakeHeight / 100
+            lednScore.PaddingHoriz = m_oPanelOptions.ScorePaddingHorizontal * lScoreFontSize / 100
+            lednScore.PaddingVertical = lScoreFontSize * dblPaddingVert
+            lednScore.Spacing = m_oPanelOptions.ScoreSpacingDigits * lScoreFontSize / 100
             lednScore.MaxValue = m_oPanelOptions.ScoreMaxValue
         End If
 
-        lednScore.FontSize = fakeHeight
+        lednScore.FontSize = lScoreFontSize
         ' Read back only after every LED setting above has been applied.
         oNewSize.Height += lednScore.Height
         oNewSize.Width += lednScore.Width
 
         If Not m_oPanelOptions Is Nothing AndAlso _
                 m_oPanelOptions.TeamNameLocation <> TeamNameLocationEnum.None Then
-            m_oTeamNameArea.Height = NewHeight * (lameHeight / lProportionTotal)
+            m_oTeamNameArea.Height = NewHeight * (lNameProportion / lProportionTotal)
             oNewSize.Height += m_oTeamNameArea.Height + NewHeight * (PROPORTION_SPACING / lProportionTotal)
         End If
 

@@ -8,7 +8,7 @@ Friend Class TeamPanelHandler
     Private m_oTeam As Team
     Private m_sTeamName As String
     Private m_sTeamPicture As String
-    Private m_oPanels As New Collection 'of IScoreControl
+    Private m_oPanels As New Collection 'of ITeamPanel
     Private WithEvents m_oTeamScoreHandler As MD.Handlers.NumberHandler
 
     Private m_lSortIndex As Long

@@ -62,9 +62,9 @@ Partial Friend Class frmOptions
                 '   The second condition will be used to load only the numerics that belog to the group specified in GroupName
                 If GroupName = "" Or Me.m_oOptionStore.TextGroupName(oValue.NumericName) = GroupName Then
                     Dim sValue As String = Me.m_oOptionStore.Text(oValue.NumericName)
-                    Dim dblValue As Decimal
+                    Dim decValue As Decimal
                     Try
-                        dblValue = CDec(sValue)
+                        decValue = CDec(sValue)
                     Catch ex As Exception
                         ' Text that CDec cannot parse leaves the spinner at its current value.
                         Continue For
@@ -73,11 +73,11 @@ Partial Friend Class frmOptions
                         ' Clamp before assigning, because NumericUpDown.Value throws outside
                         ' Minimum..Maximum. With a stored "150" and Maximum 100 the spinner shows
                         ' 100.
-                        If dblValue > .Maximum Then dblValue = .Maximum
-                        If dblValue < .Minimum Then dblValue = .Minimum
+                        If decValue > .Maximum Then decValue = .Maximum
+                        If decValue < .Minimum Then decValue = .Minimum
                         ' A changed Value raises ValueChanged, which writes the clamped number
                         ' back to the store.
-                        .Value = dblValue
+                        .Value = decValue
                     End With
                 End If
             Next

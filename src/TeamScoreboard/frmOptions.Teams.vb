@@ -61,15 +61,15 @@ Partial Friend Class frmOptions
 		
 		Dim StartingPosition As Integer
 		Dim EndingPosition As Integer
-		Dim Step_Renamed As Integer
+		Dim LoopStep As Integer
 		If PositionChange > 0 Then
 			StartingPosition = Rows.GetUpperBound(0)
 			EndingPosition = 0
-			Step_Renamed = -1
+			LoopStep = -1
 		ElseIf PositionChange < 0 Then 
 			StartingPosition = 0
 			EndingPosition = Rows.GetUpperBound(0)
-			Step_Renamed = 1
+			LoopStep = 1
 		Else
 			Exit Sub
 		End If
@@ -91,7 +91,7 @@ Partial Friend Class frmOptions
 		' Rows are moved starting from the far end in the direction of travel. When moving {2,3}
 		' down, 3 goes to 4 first and then 2 goes to 3. Going top-first would put row 2 at index
 		' 3, where the next pass would pick it up and move it again.
-		For loop_index = StartingPosition To EndingPosition Step Step_Renamed
+		For loop_index = StartingPosition To EndingPosition Step LoopStep
 			Dim source_row As Integer = Rows(loop_index)
 			oRow = dgvTeams.Rows(source_row)
 			dgvTeams.Rows.RemoveAt(source_row)

@@ -75,7 +75,7 @@ Friend Class frmSplash
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkConfigureMultipleScreens.LinkClicked
+    Private Sub lnkConfigureMultipleScreens_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkConfigureMultipleScreens.LinkClicked
         Help.ShowHelp(Me, "http://www.norrirex.com/screensetup")
     End Sub
 
