@@ -197,7 +197,7 @@ Partial Friend Class frmOptions
 			Long.TryParse(ScoreStr, oTeam.Score)
 			' A cell value that is not a Keys value, such as an unset cell, becomes Keys.None.
 			If TypeOf oRow.Cells("colBuzzInKey").Value Is Keys Then
-				oTeam.BuzzInKey = CType([Enum].Parse(GetType(Keys), CStr(oRow.Cells("colBuzzInKey").Value)), System.Windows.Forms.Keys)
+				oTeam.BuzzInKey = CType(oRow.Cells("colBuzzInKey").Value, Keys)
 			Else
 				oTeam.BuzzInKey = Keys.None
 			End If
@@ -564,7 +564,6 @@ Partial Friend Class frmOptions
 	''' and is left with Keys.None.
 	''' </summary>
 	Private Sub ClearTeamKeysUsingKeySettingsKeys()
-		Dim NewKey As Keys = Keys.None
 		Dim oRow As DataGridViewRow
 		For Each oRow In dgvTeams.Rows
 			Dim CurrentKey As Keys = CType(CInt(oRow.Cells("colBuzzInKey").Value), Keys)
@@ -574,8 +573,8 @@ Partial Friend Class frmOptions
 			If KeyT.GetKeyUser(CurrentKey, "") Is Nothing Then
 				Continue For
 			End If
-			oRow.Cells("colBuzzInKey").Value = NewKey
-			oRow.Cells("colBuzzInKeyDisplay").Value = KeyCodeToStr(NewKey)
+			oRow.Cells("colBuzzInKey").Value = Keys.None
+			oRow.Cells("colBuzzInKeyDisplay").Value = KeyCodeToStr(Keys.None)
 		Next
 	End Sub
 	Private Sub psBackgroundPicture_PictureChanged(ByRef sender As PictureSelect, ByVal NewPicture As String) Handles psBackgroundPicture.PictureChanged
