@@ -282,7 +282,7 @@ Friend Class frmController
             Dim lClockSize As Long
             ' ClockSize is a percentage of the free panel height. It defaults to 25 when the
             ' option is missing or not a whole number.
-            If Not Long.TryParse(SBOptions.Text("ClockSize"), lClockSize) Then lClockSize = 25
+            If Not Long.TryParse(SBOptions.Text("ClockSize"), lClockSize) Then lClockSize = CLOCK_PERCENT_DEFAULT
 
             Dim szMaxPanelArea As Size
             ' Free height is what remains after the paddings, the borders, the credit label and
@@ -434,7 +434,7 @@ Friend Class frmController
             Me.lblScoreboardTitle.Visible = False
         Else
             Dim lHeight As Long
-            If Not Long.TryParse(SBOptions.Text("ScoreboardTitleHeight"), lHeight) Then lHeight = 10
+            If Not Long.TryParse(SBOptions.Text("ScoreboardTitleHeight"), lHeight) Then lHeight = SCOREBOARD_TITLE_HEIGHT_DEFAULT
             Me.lblScoreboardTitle.Bounds = New System.Drawing.Rectangle(CInt(BorderPadding), AvailableArea.Y, CInt(AvailableArea.Width - 2 * BorderPadding), CInt((lHeight / 100) * Me.ClientSize.Height))
             Dim lUsed As Long
             lUsed = Me.lblScoreboardTitle.Bottom - AvailableArea.Y
@@ -455,7 +455,7 @@ Friend Class frmController
             Me.picScoreboardPicture.Visible = False
         Else
             Dim lHeight As Long
-            If Not Long.TryParse(SBOptions.Text("ScoreboardPictureHeight"), lHeight) Then lHeight = 10
+            If Not Long.TryParse(SBOptions.Text("ScoreboardPictureHeight"), lHeight) Then lHeight = SCOREBOARD_PICTURE_HEIGHT_DEFAULT
             Me.picScoreboardPicture.Bounds = New System.Drawing.Rectangle(CInt(BorderPadding), AvailableArea.Y + BorderPadding, CInt(AvailableArea.Width - 2 * BorderPadding), CInt((lHeight / 100) * Me.ClientSize.Height))
             Dim lUsed As Long
             lUsed = Me.picScoreboardPicture.Bottom - AvailableArea.Y
